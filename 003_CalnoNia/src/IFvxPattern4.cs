@@ -1,0 +1,43 @@
+using System;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+namespace CalnoNia
+{
+    [ComImport, Guid("4CCAC8E4-710A-4D88-9920-402F22588434"), TypeLibType(4160)]
+    public interface IFvxPattern4 : IFvxPattern3
+    {
+        [DispId(1)]
+        void GetErrReport(out int ErrRep);
+        [DispId(2)]
+        void Load();
+        [DispId(3)]
+        void Save();
+        [DispId(4)]
+        void MakePattern([MarshalAs(UnmanagedType.IUnknown), In] object pIFvxImage, [MarshalAs(UnmanagedType.IUnknown), In] object pIRect, [MarshalAs(UnmanagedType.IUnknown), In] object pIFvPos);
+        [DispId(5)]
+        void Disp([In] int lWindowPosX = -1, [In] int lWindowPosY = -1);
+        [DispId(6)]
+        void GetPatternIF(out int pIPattern, out int pIMask);
+        [DispId(7)]
+        void SetMaskData([In] ref int pMask, [In] int nBit);
+
+        [DispId(10)]
+        void GetCenterMarkOffset(out double dOffsetX, out double dOffsetY);
+        [DispId(11)]
+        void SetCenterMarkOffset([In] double dOffsetX, [In] double dOffsetY);
+        [DispId(12)]
+        void DefMask([In] int lWindowPosX = -1, [In] int lWindowPosY = -1);
+        [DispId(13)]
+        void ShowPropertyPage();
+        [DispId(14)]
+        void GetPatternArea([MarshalAs(UnmanagedType.IUnknown), In] object pArea);
+        [DispId(15)]
+        void GetPatternAdrs(out int pPtnAdrs, out int pMskAdrs);
+        [DispId(-552)]
+        void AboutBox();
+        [DispId(16)]
+        void PaintOnMask([MarshalAs(UnmanagedType.IUnknown), In] object pObj, [In] int nScope, [In] int nBit, [In] int nOption);
+        [DispId(17)]
+        int DefMask2([In] int lWindowPosX = -1, [In] int lWindowPosY = -1);
+    }
+}
