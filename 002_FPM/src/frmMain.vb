@@ -1576,7 +1576,7 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtSobelEdgeThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSobelEdgeThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSobelEdgeThresh.KeyPress
         Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
         If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
             e.Handled = False

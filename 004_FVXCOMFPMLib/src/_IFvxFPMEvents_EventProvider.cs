@@ -23,7 +23,7 @@ internal sealed partial class _IFvxFPMEvents_EventProvider : _IFvxFPMEvents_Even
     m_ConnectionPointContainer = (IConnectionPointContainer)RCWtestObj;
   }
   public void Dispose() {
-    Finalize();
+    Cleanup();
     GC.SuppressFinalize(this);
   }
 }
