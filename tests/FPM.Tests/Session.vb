@@ -4,6 +4,8 @@ Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports FPM
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts the program the way a user does, on a UI thread of its own, and answers the windows it
 ''' opens: the licence (Yes unless told), the camera-setting dialog (the INI given, or no camera),
