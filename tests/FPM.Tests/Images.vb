@@ -45,6 +45,11 @@ Public Module Images
         Return path
     End Function
 
+    ''' <summary>A text box of the main window, by name.</summary>
+    Friend Function Box(ByVal main As FPM.frmMain, ByVal name As String) As TextBox
+        Return CType(GetType(FPM.frmMain).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main), TextBox)
+    End Function
+
     ''' <summary>Types a key into a box; True when the box lets it through.</summary>
     Public Function Typed(ByVal box As TextBox, ByVal key As Char) As Boolean
         Dim e As New KeyPressEventArgs(key)
