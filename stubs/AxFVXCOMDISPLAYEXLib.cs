@@ -111,9 +111,31 @@ namespace AxFVXCOMDISPLAYEXLib {
 				errCode = ErrDataType;
 				throw new ArgumentException("DrawData: unknown data", "data");
 			}
-			items.Add(new Item { Overlay = overlay, Pen = PenColor, Font = FontColor, Data = data });
+			items.Add(new Item { Overlay = overlay, Pen = PenColor, Font = FontColor, Data = Copy(data) });
 			Invalidate();
 			return 0;
+		}
+
+		// The overlay keeps what the data held when drawn, as the caller may reuse the object.
+		private static object Copy(object data) {
+			FvRectangle r = data as FvRectangle;
+			FvPoint p = data as FvPoint;
+			FvLineSegmentClass l = data as FvLineSegmentClass;
+			FvPointGroup points = data as FvPointGroup;
+			if (r != null) {
+				return new FvRectangle { xs = r.xs, ys = r.ys, xe = r.xe, ye = r.ye };
+			} else if (p != null) {
+				return new FvPoint { x = p.x, y = p.y };
+			} else if (l != null) {
+				return new FvLineSegmentClass { xs = l.xs, ys = l.ys, xe = l.xe, ye = l.ye };
+			} else if (points != null) {
+				FvPointGroup copy = new FvPointGroup();
+				copy.Points.AddRange(points.Points);
+				return copy;
+			}
+			FvSearchResultGroup results = new FvSearchResultGroup();
+			results.Results.AddRange(((FvSearchResultGroup)data).Results);
+			return results;
 		}
 
 		public int DrawText(int overlay, FvPoint point, string text) {
@@ -183,7 +205,7 @@ namespace AxFVXCOMDISPLAYEXLib {
 			}
 			if (AScopeMode == 1 && image != null && ascopeRow >= 0 && ascopeRow < image.Height) {
 				PointF[] profile = new PointF[image.Width];
-				float bottom = (float)(image.Height * magnification);
+				float bottom = Math.Min(ClientSize.Height, (float)(image.Height * magnification));
 				for (int x = 0; x < image.Width; x++) {
 					profile[x] = new PointF((float)((x + 0.5) * magnification), bottom - image.Pixels[ascopeRow * image.Width + x] * bottom / 255f);
 				}

@@ -7,7 +7,10 @@ Imports AxFVXCOMFILEACCESSLib
 Public Module Images
     Public ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "fpm-tests")
 
-    ''' <summary>Each pose: centre x, y, angle in degrees (counterclockwise on the screen), scale.</summary>
+    ''' <summary>
+    ''' Each pose: centre x, y, angle in degrees (counterclockwise on the screen), scale, and with a
+    ''' fifth value a small bar of clutter between the shape's arms.
+    ''' </summary>
     Public Function Scene(ByVal name As String, ByVal ParamArray poses As Single()()) As String
         IO.Directory.CreateDirectory(Folder)
         Dim path As String = IO.Path.Combine(Folder, name)
@@ -21,6 +24,7 @@ Public Module Images
                 g.FillRectangle(Brushes.White, -30, -30, 60, 20)
                 g.FillRectangle(Brushes.White, -30, -10, 20, 40)
                 g.FillEllipse(Brushes.Gray, 0, 0, 25, 25)
+                If p.Length > 4 Then g.FillRectangle(Brushes.White, 2, -8, 14, 5)
                 g.Restore(state)
             Next
             Dim pixels(512 * 480 - 1) As Byte
@@ -34,8 +38,8 @@ Public Module Images
         Return path
     End Function
 
-    Public Function Pose(ByVal x As Single, ByVal y As Single, Optional ByVal angle As Single = 0, Optional ByVal scale As Single = 1) As Single()
-        Return New Single() {x, y, angle, scale}
+    Public Function Pose(ByVal x As Single, ByVal y As Single, Optional ByVal angle As Single = 0, Optional ByVal scale As Single = 1, Optional ByVal clutter As Boolean = False) As Single()
+        Return If(clutter, New Single() {x, y, angle, scale, 1}, New Single() {x, y, angle, scale})
     End Function
 
     Public Function TempPath(ByVal name As String) As String

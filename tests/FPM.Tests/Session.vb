@@ -65,6 +65,8 @@ Public Class Session
     Private testSteps As Action
 
     Private Sub AnswerWindows()
+        ' A dialog shown again (a file dialog keeps its window) is a new question.
+        handled.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible OrElse Not f.Modal OrElse handled.Contains(f) Then Continue For
             handled.Add(f)
@@ -94,6 +96,14 @@ Public Class Session
                             Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
                             CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = path
                             CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+                        End Sub)
+    End Sub
+
+    ''' <summary>Answers the next ROI or mask dialog: does what the user does, then OK or Cancel.</summary>
+    Public Sub DialogAnswer(Of T As Form)(ByVal user As Action(Of T), ByVal result As DialogResult)
+        Dialogs.Enqueue(Sub(f)
+                            user(CType(f, T))
+                            f.DialogResult = result
                         End Sub)
     End Sub
 
