@@ -86,8 +86,9 @@ Public Class PatternTests
     <Fact>
     Public Sub ShowsThePatternInItsWindow()
         Session.Run(Sub(s)
+                        Dim before As Integer = Application.OpenForms.Count
                         s.App.cmdDispPattern.PerformClick()
-                        Assert.Equal(0, Application.OpenForms.Count - 1)
+                        Assert.Equal(before, Application.OpenForms.Count)
                         LoadPicture(s)
                         Register(s, 30, 30, 170, 170, New Point(100, 100))
                         s.App.cmdDispPattern.PerformClick()

@@ -58,6 +58,9 @@ Public Class Session
               End Sub
         answer.Start()
         GetType(frmMain).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
         answer.Dispose()
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
