@@ -150,11 +150,6 @@ namespace AxFVXCOMDISPLAYEXLib {
 			Invalidate();
 		}
 
-		// What each overlay holds, for a reader that cannot see the screen.
-		public int OverlayCount(int overlay) {
-			return items.FindAll(i => i.Overlay == overlay).Count;
-		}
-
 		private PointF Screen(double x, double y) {
 			return new PointF((float)((x + 0.5) * magnification), (float)((y + 0.5) * magnification));
 		}

@@ -28,7 +28,7 @@ namespace CalnoNia {
 		// cut from and its centre mark relative to the area's top-left corner.
 		public FvxImage Image { get; private set; }
 		public bool[] Mask { get; private set; }
-		public FvRectangle Area { get; private set; }
+		private FvRectangle Area { get; set; }
 		public double CenterX { get; private set; }
 		public double CenterY { get; private set; }
 
@@ -219,10 +219,19 @@ namespace CalnoNia {
 			}
 		}
 
+		private Point last;
+
+		// A drag paints the pixels along its way.
 		private void OnCanvasMouse(object sender, MouseEventArgs e) {
+			Point at = new Point(e.X / Zoom, e.Y / Zoom);
 			if (e.Button == MouseButtons.Left || e.Button == MouseButtons.Right) {
-				PaintMask(e.X / Zoom, e.Y / Zoom, e.Button == MouseButtons.Left);
+				Point from = last != Point.Empty ? last : at;
+				int steps = Math.Max(Math.Abs(at.X - from.X), Math.Abs(at.Y - from.Y));
+				for (int i = 0; i <= steps; i++) {
+					PaintMask(from.X + (at.X - from.X) * i / Math.Max(steps, 1), from.Y + (at.Y - from.Y) * i / Math.Max(steps, 1), e.Button == MouseButtons.Left);
+				}
 			}
+			last = e.Button == MouseButtons.None ? Point.Empty : at;
 		}
 
 		private void OnCanvasPaint(object sender, PaintEventArgs e) {

@@ -38,7 +38,7 @@ Public Class ExecuteTests
                         Found(hits, 420, 360, -5, 100)
                         Assert.Contains("サーチ個数 : 4", s.App.txtResult.Text)
                         Assert.Contains("000  ", s.App.txtResult.Text)
-                        Assert.Equal(2 + 2 * 4, s.App.AxFvxDisplayEx1.OverlayCount(0))
+                        Assert.Equal(2 + 2 * 4, Overlay(s.App.AxFvxDisplayEx1, 0))
                         Assert.Empty(s.Messages)
                     End Sub)
     End Sub
@@ -55,7 +55,7 @@ Public Class ExecuteTests
                         Assert.DoesNotContain(kept, Function(h) Math.Abs(h.x - 420) < 5)
                         Assert.Contains("-----スコア再計算(緑)", s.App.txtResult.Text)
                         Assert.Contains("個数 : 3", s.App.txtResult.Text)
-                        Assert.Equal(2 + 2 * 4 + 1 + 2 * 3, s.App.AxFvxDisplayEx1.OverlayCount(0))
+                        Assert.Equal(2 + 2 * 4 + 1 + 2 * 3, Overlay(s.App.AxFvxDisplayEx1, 0))
                     End Sub)
     End Sub
 
@@ -78,7 +78,7 @@ Public Class ExecuteTests
         Session.Run(Sub(s)
                         Prepare(s)
                         s.App.CmdImageEdgeDisp.PerformClick()
-                        Assert.Equal(2, s.App.AxFvxDisplayEx1.OverlayCount(1))
+                        Assert.Equal(2, Overlay(s.App.AxFvxDisplayEx1, 1))
                         Dim sigmoid As New FvPointGroup, sobel As New FvPointGroup
                         s.App.AxFvxFPM1.GetEdgeData(s.App.AxFvxImage1.GetOcx, sigmoid)
                         Assert.InRange(sigmoid.Count, 1500, 4000)
@@ -88,7 +88,7 @@ Public Class ExecuteTests
                         Assert.Equal(1, s.App.AxFvxFPM1.SelectFilter)
                         Assert.InRange(sobel.Count, 1500, 4000)
                         s.App.cmdImageCls.PerformClick()
-                        Assert.Equal(0, s.App.AxFvxDisplayEx1.OverlayCount(1))
+                        Assert.Equal(0, Overlay(s.App.AxFvxDisplayEx1, 1))
                     End Sub)
     End Sub
 
@@ -100,14 +100,14 @@ Public Class ExecuteTests
                         Dim w As FrmPtnDisp = Application.OpenForms.OfType(Of FrmPtnDisp)().Single()
                         Assert.Equal("Filter:相関エッジ", w.lblSelectFilter.Text)
                         Assert.Equal("通知位置( 70.0, 70.0 )", w.lblCenterMark.Text)
-                        Assert.Equal(3, w.AxFvxDisplayEx1.OverlayCount(0))
+                        Assert.Equal(3, Overlay(w.AxFvxDisplayEx1, 0))
                         Assert.Equal(141, w.AxFvxDisplayEx1.Width)
                         Scrolled(w.HScrlImageScale, 3)
                         Assert.Equal("×2.0", w.lblImageScale.Text)
                         Assert.Equal(2.0, w.AxFvxDisplayEx1.Magnification)
                         Assert.Equal(282, w.AxFvxDisplayEx1.Width)
                         w.chkEdgeDisp.Checked = False
-                        Assert.Equal(2, w.AxFvxDisplayEx1.OverlayCount(0))
+                        Assert.Equal(2, Overlay(w.AxFvxDisplayEx1, 0))
                         w.Close()
                         s.App.cmbFilterSelect.SelectedIndex = 1
                         s.App.cmdDispCenterMark.PerformClick()

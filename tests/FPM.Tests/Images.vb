@@ -1,3 +1,4 @@
+Imports System.Collections
 Imports AxFVXCOMFILEACCESSLib
 
 ''' <summary>
@@ -52,6 +53,16 @@ Public Module Images
     ''' <summary>A text box of the main window, by name.</summary>
     Friend Function Box(ByVal main As FPM.frmMain, ByVal name As String) As TextBox
         Return CType(GetType(FPM.frmMain).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main), TextBox)
+    End Function
+
+    ''' <summary>How many drawings an overlay of a display holds.</summary>
+    Public Function Overlay(ByVal display As AxFVXCOMDISPLAYEXLib.AxFvxDisplayEx, ByVal number As Integer) As Integer
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public
+        Dim items As IEnumerable = CType(GetType(AxFVXCOMDISPLAYEXLib.AxFvxDisplayEx).GetField("items", flags).GetValue(display), IEnumerable)
+        Overlay = 0
+        For Each item As Object In items
+            If CInt(item.GetType().GetField("Overlay", flags).GetValue(item)) = number Then Overlay += 1
+        Next
     End Function
 
     ''' <summary>Types a key into a box; True when the box lets it through.</summary>

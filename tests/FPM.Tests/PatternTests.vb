@@ -94,7 +94,7 @@ Public Class PatternTests
                         s.App.cmdDispPattern.PerformClick()
                         Dim window As Form = Application.OpenForms(Application.OpenForms.Count - 1)
                         Assert.Equal("Pattern", window.Text)
-                        Assert.Equal(1, CType(window.Controls(0), AxFVXCOMDISPLAYEXLib.AxFvxDisplayEx).OverlayCount(0))
+                        Assert.Equal(1, Overlay(CType(window.Controls(0), AxFVXCOMDISPLAYEXLib.AxFvxDisplayEx), 0))
                     End Sub)
     End Sub
 

@@ -28,8 +28,8 @@ Public Class ScreenTests
                         s.App.AxFvxDisplayEx1.DrawData(1, New FVDATASLib.FvPoint)
                         s.App.cmdResultTextClear.PerformClick()
                         Assert.Equal("", s.App.txtResult.Text)
-                        Assert.Equal(0, s.App.AxFvxDisplayEx1.OverlayCount(0))
-                        Assert.Equal(1, s.App.AxFvxDisplayEx1.OverlayCount(1))
+                        Assert.Equal(0, Overlay(s.App.AxFvxDisplayEx1, 0))
+                        Assert.Equal(1, Overlay(s.App.AxFvxDisplayEx1, 1))
                     End Sub)
     End Sub
 
