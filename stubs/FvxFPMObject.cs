@@ -228,7 +228,7 @@ namespace FVXCOMFPMLib {
 
 		// The pattern's edge points relative to its centre mark, and its size.
 		private double[] patternX, patternY;
-		private double patternSize, patternRadius;
+		private double patternSize, patternRadius, centerX, centerY;
 		private int patternWidth, patternHeight;
 		private bool[] patternNear;
 		private int[] imageDistance;
@@ -264,8 +264,6 @@ namespace FVXCOMFPMLib {
 			centerY = pattern.CenterY;
 			errCode = 0;
 		}
-
-		private double centerX, centerY;
 
 		// Counts the points that land within tol pixels of an image edge; stops at -1 once need is
 		// out of reach. sumDistance adds up their distances (capped, interpolated between pixels),
