@@ -80,28 +80,14 @@ namespace AxFVXCOMDISPLAYEXLib {
 
 		// Takes a copy of an image, or of the picture of a pattern object (none for an empty one).
 		public void DrawImage(object pImage) {
-			FvxImage source = pImage as FvxImage;
-			if (pImage is CalnoNia.FvxPatternObject) {
-				source = ((CalnoNia.FvxPatternObject)pImage).Image;
-				if (source == null) {
-					image = null;
-					bitmap = null;
-					Invalidate();
-					return;
-				}
-			}
-			if (source == null) {
+			CalnoNia.FvxPatternObject pattern = pImage as CalnoNia.FvxPatternObject;
+			FvxImage source = pattern != null ? pattern.Image : pImage as FvxImage;
+			if (source == null && pattern == null) {
 				errCode = ErrNoData;
 				throw new ArgumentException("DrawImage: no image", "pImage");
 			}
 			image = source;
-			bitmap = new Bitmap(source.Width, source.Height);
-			for (int y = 0; y < source.Height; y++) {
-				for (int x = 0; x < source.Width; x++) {
-					byte v = source.Pixels[y * source.Width + x];
-					bitmap.SetPixel(x, y, Color.FromArgb(v, v, v));
-				}
-			}
+			bitmap = source == null ? null : source.ToBitmap();
 			errCode = 0;
 			Invalidate();
 		}

@@ -11,7 +11,6 @@ namespace AxFVXCOMFPMLib {
 	public class AxHost : Control, ISupportInitialize {
 		private readonly Guid clsid;
 		private object instance;
-		private AboutBoxDelegate aboutBoxDelegate;
 
 		protected AxHost(string clsid) {
 			this.clsid = new Guid(clsid);
@@ -56,8 +55,8 @@ namespace AxFVXCOMFPMLib {
 		protected virtual void DetachSink() {
 		}
 
+		// The stand-in host offers no verbs, so the about-box handler is not kept.
 		protected void SetAboutBoxDelegate(AboutBoxDelegate d) {
-			aboutBoxDelegate = d;
 		}
 
 		public delegate void AboutBoxDelegate();

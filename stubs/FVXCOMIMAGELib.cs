@@ -2,6 +2,7 @@
 // ActiveX wrapper AxFVXCOMIMAGELib.AxFvxImage. The image keeps one byte a pixel: the gray level,
 // or the luminance of a colour image, with the bit depth and kind that it was given.
 using System;
+using System.Drawing;
 using System.Runtime.InteropServices;
 
 namespace FVXCOMIMAGELib {
@@ -32,6 +33,15 @@ namespace FVXCOMIMAGELib {
 			BitPerPixel = bitPerPixel;
 			ImageType = imageType;
 			Pixels = new byte[width * height];
+		}
+
+		// A picture of the gray levels, for drawing.
+		public Bitmap ToBitmap() {
+			Bitmap bitmap = new Bitmap(Width, Height);
+			for (int i = 0; i < Pixels.Length; i++) {
+				bitmap.SetPixel(i % Width, i / Width, Color.FromArgb(Pixels[i], Pixels[i], Pixels[i]));
+			}
+			return bitmap;
 		}
 
 		public bool IsGray8 {

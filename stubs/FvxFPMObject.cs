@@ -279,15 +279,13 @@ namespace FVXCOMFPMLib {
 				int x = (int)Math.Floor(fx), y = (int)Math.Floor(fy);
 				if (x < 0 || y < 0 || x >= w - 1 || y >= h - 1) {
 					sumDistance += cap;
-				} else if (coarse) {
-					hits += dist[(int)(fy + 0.5) * w + (int)(fx + 0.5)] <= 3 * tol ? 1 : 0;
 				} else {
-					double ax = fx - x, ay = fy - y;
-					int i0 = y * w + x;
-					sumDistance += (1 - ay) * ((1 - ax) * Math.Min(dist[i0], cap) + ax * Math.Min(dist[i0 + 1], cap))
-						+ ay * ((1 - ax) * Math.Min(dist[i0 + w], cap) + ax * Math.Min(dist[i0 + w + 1], cap));
-					if (dist[(int)(fy + 0.5) * w + (int)(fx + 0.5)] <= 3 * tol) {
-						hits++;
+					hits += dist[(int)(fy + 0.5) * w + (int)(fx + 0.5)] <= 3 * tol ? 1 : 0;
+					if (!coarse) {
+						double ax = fx - x, ay = fy - y;
+						int i0 = y * w + x;
+						sumDistance += (1 - ay) * ((1 - ax) * Math.Min(dist[i0], cap) + ax * Math.Min(dist[i0 + 1], cap))
+							+ ay * ((1 - ax) * Math.Min(dist[i0 + w], cap) + ax * Math.Min(dist[i0 + w + 1], cap));
 					}
 				}
 				if (hits + px.Length - 1 - i < need) {

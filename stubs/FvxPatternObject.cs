@@ -192,11 +192,7 @@ namespace CalnoNia {
 		public MaskDialog(FvxImage image, bool[] mask) {
 			this.image = image;
 			Mask = (bool[])mask.Clone();
-			bitmap = new Bitmap(image.Width, image.Height);
-			for (int i = 0; i < image.Pixels.Length; i++) {
-				byte v = image.Pixels[i];
-				bitmap.SetPixel(i % image.Width, i / image.Width, Color.FromArgb(v, v, v));
-			}
+			bitmap = image.ToBitmap();
 			Text = "Mask";
 			FormBorderStyle = FormBorderStyle.FixedDialog;
 			canvas = new DoubleBufferedPanel { Location = new Point(8, 8), Size = new Size(image.Width * Zoom, image.Height * Zoom) };
