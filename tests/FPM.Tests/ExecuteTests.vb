@@ -1,4 +1,3 @@
-Imports AxFVXCOMROILib
 Imports FPM
 Imports FVDATASLib
 
@@ -6,13 +5,8 @@ Public Class ExecuteTests
     Private Shared ReadOnly Picture As String = Scene("execute.bmp", Pose(100, 100), Pose(340, 130, 10), Pose(250, 340, 0, 1.08F), Pose(420, 360, -5, 1, True))
 
     Private Shared Sub Prepare(ByVal s As Session)
-        s.FileAnswer(s.App.OpenFileDialog1, Picture)
-        s.App.cmdLoadImage.PerformClick()
-        s.DialogAnswer(Of RoiDialog)(Sub(d)
-                                         d.Drag(30, 30, 170, 170)
-                                         d.PickPoint(100, 100)
-                                     End Sub, DialogResult.OK)
-        s.App.cmdSetPattern.PerformClick()
+        s.LoadImage(Picture)
+        s.RegisterPattern(30, 30, 170, 170, New Point(100, 100))
     End Sub
 
     Private Shared Function Results(ByVal s As Session) As List(Of FvSearchResult)
@@ -66,8 +60,7 @@ Public Class ExecuteTests
         Session.Run(Sub(s)
                         s.App.cmdExecute.PerformClick()
                         Prepare(s)
-                        s.FileAnswer(s.App.OpenFileDialog1, small)
-                        s.App.cmdLoadImage.PerformClick()
+                        s.LoadImage(small)
                         s.App.cmdExecute.PerformClick()
                         Assert.Equal({"エラー: 実行失敗しました｡ ErrCode = 5005" & vbCrLf, "エラー: 実行失敗しました｡ ErrCode = 5005" & vbCrLf}, s.Messages)
                     End Sub)

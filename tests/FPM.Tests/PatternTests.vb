@@ -9,24 +9,11 @@ Public Class PatternTests
         Return CType(s.App.AxFvxPattern1.GetOcx, FvxPatternObject)
     End Function
 
-    Private Shared Sub LoadPicture(ByVal s As Session)
-        s.FileAnswer(s.App.OpenFileDialog1, Picture)
-        s.App.cmdLoadImage.PerformClick()
-    End Sub
-
-    Private Shared Sub Register(ByVal s As Session, ByVal xs As Integer, ByVal ys As Integer, ByVal xe As Integer, ByVal ye As Integer, Optional ByVal point As Point? = Nothing)
-        s.DialogAnswer(Of RoiDialog)(Sub(d)
-                                         d.Drag(xs, ys, xe, ye)
-                                         If point.HasValue Then d.PickPoint(point.Value.X, point.Value.Y)
-                                     End Sub, DialogResult.OK)
-        s.App.cmdSetPattern.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub RegistersTheDraggedRectangleAroundThePickedPoint()
         Session.Run(Sub(s)
-                        LoadPicture(s)
-                        Register(s, 170, 160, 30, 40, New Point(100, 100))
+                        s.LoadImage(Picture)
+                        s.RegisterPattern(170, 160, 30, 40, New Point(100, 100))
                         Dim p As FvxPatternObject = Pattern(s)
                         Assert.Equal(141, p.Image.Width)
                         Assert.Equal(121, p.Image.Height)
@@ -42,8 +29,8 @@ Public Class PatternTests
     <Fact>
     Public Sub WithoutAPointTheCentreOfTheRectangleIsUsed()
         Session.Run(Sub(s)
-                        LoadPicture(s)
-                        Register(s, 100, 100, 200, 180)
+                        s.LoadImage(Picture)
+                        s.RegisterPattern(100, 100, 200, 180)
                         Dim x, y As Double
                         s.App.AxFvxPattern1.GetCenterMarkOffset(x, y)
                         Assert.Equal(50.5, x)
@@ -55,8 +42,8 @@ Public Class PatternTests
     <Fact>
     Public Sub CancelInTheRoiDialogKeepsThePatternAndTheRegion()
         Session.Run(Sub(s)
-                        LoadPicture(s)
-                        Register(s, 30, 30, 170, 170, New Point(100, 100))
+                        s.LoadImage(Picture)
+                        s.RegisterPattern(30, 30, 170, 170, New Point(100, 100))
                         Dim before As FVXCOMIMAGELib.FvxImage = Pattern(s).Image
                         s.DialogAnswer(Of RoiDialog)(Sub(d) d.Drag(0, 0, 50, 50), DialogResult.Cancel)
                         s.App.cmdSetPattern.PerformClick()
@@ -89,8 +76,8 @@ Public Class PatternTests
                         Dim before As Integer = Application.OpenForms.Count
                         s.App.cmdDispPattern.PerformClick()
                         Assert.Equal(before, Application.OpenForms.Count)
-                        LoadPicture(s)
-                        Register(s, 30, 30, 170, 170, New Point(100, 100))
+                        s.LoadImage(Picture)
+                        s.RegisterPattern(30, 30, 170, 170, New Point(100, 100))
                         s.App.cmdDispPattern.PerformClick()
                         Dim window As Form = Application.OpenForms(Application.OpenForms.Count - 1)
                         Assert.Equal("Pattern", window.Text)
@@ -101,8 +88,8 @@ Public Class PatternTests
     <Fact>
     Public Sub TheMaskPaintedIsKeptOnOkAndDroppedOnCancel()
         Session.Run(Sub(s)
-                        LoadPicture(s)
-                        Register(s, 30, 30, 170, 170, New Point(100, 100))
+                        s.LoadImage(Picture)
+                        s.RegisterPattern(30, 30, 170, 170, New Point(100, 100))
                         s.DialogAnswer(Of MaskDialog)(Sub(d)
                                                           d.PaintMask(5, 6, True)
                                                           d.PaintMask(7, 6, True)
@@ -121,8 +108,8 @@ Public Class PatternTests
     Public Sub ASavedPatternLoadsBackWithItsMask()
         Dim file As String = TempPath("saved.pat")
         Session.Run(Sub(s)
-                        LoadPicture(s)
-                        Register(s, 30, 30, 170, 170, New Point(100, 90))
+                        s.LoadImage(Picture)
+                        s.RegisterPattern(30, 30, 170, 170, New Point(100, 90))
                         s.DialogAnswer(Of MaskDialog)(Sub(d) d.PaintMask(3, 4, True), DialogResult.OK)
                         s.App.cmdSetPatternMask.PerformClick()
                         s.FileAnswer(s.App.SaveFileDialog1, file)

@@ -110,6 +110,21 @@ Public Class Session
                         End Sub)
     End Sub
 
+    ''' <summary>Loads an image file through 読出, the way a user picks it.</summary>
+    Public Sub LoadImage(ByVal path As String)
+        FileAnswer(App.OpenFileDialog1, path)
+        App.cmdLoadImage.PerformClick()
+    End Sub
+
+    ''' <summary>Registers a pattern through パターン登録: drags the rectangle, picks the point if given.</summary>
+    Public Sub RegisterPattern(ByVal xs As Integer, ByVal ys As Integer, ByVal xe As Integer, ByVal ye As Integer, Optional ByVal point As Point? = Nothing)
+        DialogAnswer(Of AxFVXCOMROILib.RoiDialog)(Sub(d)
+                                                      d.Drag(xs, ys, xe, ye)
+                                                      If point.HasValue Then d.PickPoint(point.Value.X, point.Value.Y)
+                                                  End Sub, DialogResult.OK)
+        App.cmdSetPattern.PerformClick()
+    End Sub
+
     ''' <summary>Keeps the UI going (windows open, paint and get answered) for a moment.</summary>
     Public Sub Pump(Optional ByVal ms As Integer = 300)
         Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
