@@ -310,7 +310,7 @@ Friend Class frmMain
         SaveFileDialog1.InitialDirectory = System.Windows.Forms.Application.StartupPath
         SaveFileDialog1.Filter = "Pattern file(*.pat)|*.pat"
         SaveFileDialog1.DefaultExt = "*.pat"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If SaveFileDialog1.FileName.Length > 0 Then
             AxFvxPattern1.SavePattrenFileName = SaveFileDialog1.FileName
             Try
@@ -510,7 +510,7 @@ Friend Class frmMain
         SaveFileDialog1.InitialDirectory = System.Windows.Forms.Application.StartupPath
         SaveFileDialog1.Filter = "bitmap file(*.bmp)|*.bmp"
         SaveFileDialog1.DefaultExt = "*.bmp"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If SaveFileDialog1.FileName.Length > 0 Then
             AxFvxFileAccess1.FilePath = SaveFileDialog1.FileName
             Try
@@ -1110,6 +1110,7 @@ Friend Class frmMain
                     EdgeResultGroup = Nothing
                     Edge = Nothing
                     SearchResult = Nothing
+                    Exit Sub
                 End If
 
                 ' kind 0 targets the main display. Any other kind targets the pattern window.

@@ -12,7 +12,7 @@ Public Class frmSelectVideoConfFile
         OpenFileDialog1.Filter = "INI file(*.Ini)|*.ini"
         OpenFileDialog1.DefaultExt = "*.INI"
 
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         ' An empty name leaves the text box as it was.
         If OpenFileDialog1.FileName.Length > 0 Then

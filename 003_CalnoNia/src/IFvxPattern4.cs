@@ -21,6 +21,24 @@ namespace CalnoNia
         [DispId(7)]
         void SetMaskData([In] ref int pMask, [In] int nBit);
 
+        [DispId(8)]
+        string LoadPattrenFileName {
+            [DispId(8)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            get;
+            [DispId(8)]
+            [param: In, MarshalAs(UnmanagedType.BStr)]
+            set;
+        }
+        [DispId(9)]
+        string SavePattrenFileName {
+            [DispId(9)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            get;
+            [DispId(9)]
+            [param: In, MarshalAs(UnmanagedType.BStr)]
+            set;
+        }
         [DispId(10)]
         void GetCenterMarkOffset(out double dOffsetX, out double dOffsetY);
         [DispId(11)]

@@ -49,6 +49,10 @@ Public Class ImageTests
                         s.FileAnswer(s.App.SaveFileDialog1, saved)
                         s.App.cmdSaveImage.PerformClick()
                         Assert.Equal(IO.File.ReadAllBytes(source), IO.File.ReadAllBytes(saved))
+                        ' Cancelled, a second save writes nothing, not even to the file chosen before.
+                        s.LoadImage(Scene("save-other.bmp", Pose(300, 300)))
+                        s.App.cmdSaveImage.PerformClick()
+                        Assert.Equal(IO.File.ReadAllBytes(source), IO.File.ReadAllBytes(saved))
                         Assert.Empty(s.Messages)
                     End Sub)
     End Sub

@@ -114,6 +114,9 @@ Public Class PatternTests
                         s.App.cmdSetPatternMask.PerformClick()
                         s.FileAnswer(s.App.SaveFileDialog1, file)
                         s.App.cmdSavePattern.PerformClick()
+                        ' Another pattern, its save cancelled: the file keeps the first one.
+                        s.RegisterPattern(100, 100, 200, 180, New Point(150, 150))
+                        s.App.cmdSavePattern.PerformClick()
                     End Sub)
         Session.Run(Sub(s)
                         s.FileAnswer(s.App.OpenFileDialog1, file)
