@@ -186,7 +186,7 @@ Public Class FrmPtnDisp
         AxFvxDisplayEx1.Height = picHeight * mag
 
         'ビットマップのコピーと表示 
-        AxFvxDisplayEx1.DrawImage((CType(frmMain.AxFvxPattern1, AxCalnoNia.AxFvxPattern).GetOcx))
+        AxFvxDisplayEx1.DrawImage(frmMain.AxFvxPattern1.GetOcx)
         '呼び出し側で領域解放(画像解放が必要?有無にかかわらず処理が早くなる)
         dispRgn = Nothing
     End Sub

@@ -570,7 +570,7 @@ Friend Class frmMain
 
             '		フィルタ選択　0 -> SigmoidフィルタによるCorrEdf
             '					1 -> ＳobelフィルタによるNmsSobel
-            cmbFilterSelect.SelectedIndex = (AxFvxFPM1.SelectFilter)
+            cmbFilterSelect.SelectedIndex = AxFvxFPM1.SelectFilter
 
             txtRegionWidth.Text = AxFvxFPM1.CorrEdge_RegionWidth
             txtRegionHeight.Text = AxFvxFPM1.CorrEdge_RegionHeight
@@ -760,11 +760,11 @@ Friend Class frmMain
         fnParamaterSet = -1
         Try
             '対象範囲の設定
-            AxFvxFPM1.SetInspectArea((m_ExeRegion))
+            AxFvxFPM1.SetInspectArea(m_ExeRegion)
 
             'フィルタ選択　0 -> SigmoidフィルタによるCorrEdf
             '			 　1 -> ＳobelフィルタによるNmsSobel
-            AxFvxFPM1.SelectFilter = (cmbFilterSelect.SelectedIndex)
+            AxFvxFPM1.SelectFilter = cmbFilterSelect.SelectedIndex
 
             ''''''Corr_Edge''''''''
             If AxFvxFPM1.SelectFilter = 0 Then
@@ -1246,11 +1246,10 @@ Friend Class frmMain
     '         		 e As System.Windows.Forms.KeyPressEventArgs
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtAngleMax_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAngleMax.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        ' Only typed digits, the minus sign and backspace (ChrW(8)) get through. The minus allows
+    Private Sub txtAngleMax_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAngleMax.KeyPress
+        ' Only typed digits, the minus sign and backspace get through. The minus allows
         ' negative angles down to -180.
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = "-"c Or e.KeyChar = ChrW(8)) Then
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = "-"c Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1263,9 +1262,8 @@ Friend Class frmMain
     '            	 	 e As System.Windows.Forms.KeyPressEventArgs
     '	戻り値		: なし
     '----------------------------------------------------------------------
-    Private Sub txtAngleMin_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAngleMin.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = "-"c Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtAngleMin_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAngleMin.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = "-"c Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1277,9 +1275,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtAreaScoreErrWide_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWide.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtAreaScoreErrWide_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWide.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1291,10 +1288,9 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtAreaScoreErrWideTq_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWideTq.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
+    Private Sub txtAreaScoreErrWideTq_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWideTq.KeyPress
         ' A decimal point is allowed here, to match the CDbl value that fnParamaterSet stores.
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8) Or e.KeyChar = "."c) Then
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "."c) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1306,9 +1302,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtAreaScoreErrWideTs_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWideTs.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8) Or e.KeyChar = "."c) Then
+    Private Sub txtAreaScoreErrWideTs_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWideTs.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "."c) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1320,9 +1315,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtAreaScoreErrWideTx_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWideTx.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8) Or e.KeyChar = "."c) Then
+    Private Sub txtAreaScoreErrWideTx_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWideTx.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "."c) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1334,9 +1328,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtAreaScoreErrWideTy_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWideTy.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8) Or e.KeyChar = "."c) Then
+    Private Sub txtAreaScoreErrWideTy_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreErrWideTy.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "."c) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1348,9 +1341,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtAreaScoreNoiseWeight_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreNoiseWeight.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8) Or e.KeyChar = "."c) Then
+    Private Sub txtAreaScoreNoiseWeight_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreNoiseWeight.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back Or e.KeyChar = "."c) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1362,10 +1354,9 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtAreaScoreThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreThresh.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
+    Private Sub txtAreaScoreThresh_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAreaScoreThresh.KeyPress
         ' Digits only, matching the integer threshold from 0 to 100.
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1377,9 +1368,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtCompRate_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtCompRate.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtCompRate_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCompRate.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1391,9 +1381,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtCorrEdge_NmsLength_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtCorrEdge_NmsLength.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtCorrEdge_NmsLength_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCorrEdge_NmsLength.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1405,9 +1394,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtErrWide_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtErrWide.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtErrWide_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtErrWide.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1419,9 +1407,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtHighCompScoreThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtHighCompScoreThresh.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtHighCompScoreThresh_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtHighCompScoreThresh.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1433,9 +1420,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtLowCompScoreThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtLowCompScoreThresh.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtLowCompScoreThresh_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLowCompScoreThresh.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1447,9 +1433,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtRefineErrWide_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRefineErrWide.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtRefineErrWide_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRefineErrWide.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1461,9 +1446,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtRefineScoreThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRefineScoreThresh.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtRefineScoreThresh_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRefineScoreThresh.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1475,9 +1459,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtRegionHeight_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRegionHeight.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtRegionHeight_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRegionHeight.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1489,9 +1472,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtRegionWidth_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRegionWidth.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtRegionWidth_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRegionWidth.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1503,9 +1485,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtScaleMax_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtScaleMax.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtScaleMax_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtScaleMax.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1517,9 +1498,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtScaleMin_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtScaleMin.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtScaleMin_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtScaleMin.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1531,11 +1511,10 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtSearchNum_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSearchNum.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
+    Private Sub txtSearchNum_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearchNum.KeyPress
         ' Digits only, so a typed search count is never negative. fnParamaterSet does not
         ' range-check it.
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1547,9 +1526,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtSigmoidEdgeThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSigmoidEdgeThresh.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtSigmoidEdgeThresh_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSigmoidEdgeThresh.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1561,11 +1539,10 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtSigmoidK_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSigmoidK.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
+    Private Sub txtSigmoidK_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSigmoidK.KeyPress
         ' Without a decimal point K can only be typed as a whole number. Since K must be above 0,
         ' the smallest typed value is 1.
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1577,9 +1554,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtSobelEdgeThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSobelEdgeThresh.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtSobelEdgeThresh_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSobelEdgeThresh.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1591,9 +1567,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtSobelNmsLength_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSobelNmsLength.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtSobelNmsLength_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSobelNmsLength.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
@@ -1605,9 +1580,8 @@ Friend Class frmMain
     '	引数		:なし
     '	戻り値		:なし
     '----------------------------------------------------------------------
-    Private Sub txtVarThresh_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtVarThresh.KeyPress
-        Dim e As System.Windows.Forms.KeyPressEventArgs = eventArgs
-        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ChrW(8)) Then
+    Private Sub txtVarThresh_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVarThresh.KeyPress
+        If (("0"c <= e.KeyChar And e.KeyChar <= "9"c) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = False
         Else
             e.Handled = True     'KeyPressイベントを発生させない
