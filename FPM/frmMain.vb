@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports FVDATASLib
-Imports FPM.Module1
+Imports FPM.ErrorMessages
 Imports AxFVXCOMPERFORMANCECOUNTERLib
 
 Namespace FPM
@@ -333,7 +333,7 @@ Friend Class frmMain
         ' search, optional timed area score, then draw and list. A pattern must already be
         ' registered or loaded.
         Dim SearchResult As FvSearchResultGroup
-        Dim srPort As FvPoint
+        Dim srPoint As FvPoint
         Dim ErrCode As Integer
         Dim i As Integer
         Dim errcodetmp As Integer
@@ -341,7 +341,7 @@ Friend Class frmMain
         Dim num As Integer
         Dim areaScoreNum As Integer
         Dim areaScoreRs As FvSearchResultGroup
-        Dim exeTimeGrass As Double
+        Dim exeTimeCoarse As Double
         Dim exeTimeAreaScore As Double
 
         'エリアスコアの実行
@@ -352,7 +352,7 @@ Friend Class frmMain
 
         SearchResult = New FvSearchResultGroup
         areaScoreRs = New FvSearchResultGroup
-        srPort = New FvPoint
+        srPoint = New FvPoint
         rectangle = New FvRectangle
         '前の表示を消す
         AxFvxDisplayEx1.ClearOverlay(0)
@@ -364,7 +364,7 @@ Friend Class frmMain
         If errcodetmp = -1 Or errcodetmp = -2 Then
             SearchResult = Nothing
             areaScoreRs = Nothing
-            srPort = Nothing
+            srPoint = Nothing
             rectangle = Nothing
             Exit Sub
         End If
@@ -378,7 +378,7 @@ Friend Class frmMain
             AxFvxPerformanceCounter1.StartCount()
             AxFvxFPM1.Execute(AxFvxImage1.GetOcx, num)
             ' The elapsed time is shown in milliseconds with two decimals.
-            AxFvxPerformanceCounter1.StopCount(exeTimeGrass)
+            AxFvxPerformanceCounter1.StopCount(exeTimeCoarse)
 
             '粗サーチ結果結果取り出し
             AxFvxFPM1.GetResult(-1, SearchResult)
@@ -407,33 +407,33 @@ Friend Class frmMain
             AxFvxDisplayEx1.FontColor = System.Drawing.Color.FromArgb(255, 10, 255)
             '画面に結果を表示する
             AxFvxDisplayEx1.DrawData(0, SearchResult)
-            txtResult.Text = "-----FPMサーチ結果 (処理時間 : " & Format(exeTimeGrass, "0.00ms") & ")-----" & vbCrLf + vbCrLf + _
+            txtResult.Text = "-----FPMサーチ結果 (処理時間 : " & Format(exeTimeCoarse, "0.00ms") & ")-----" & vbCrLf + vbCrLf + _
                 "サーチ個数 : " & Format(num, "") & vbCrLf & _
                 " No    X        Y      angle      scale    score" & vbCrLf
 
             ' The loop runs over SearchResult.Count, while the header shows the num returned by
             ' Execute.
             For i = 0 To SearchResult.Count - 1
-                srPort.x = SearchResult.Item2(i).x
-                srPort.y = SearchResult.Item2(i).y
+                srPoint.x = SearchResult.Item2(i).x
+                srPoint.y = SearchResult.Item2(i).y
                 ' 0.005 is added before formatting to two decimals. For example x = 12.344 prints
                 ' as 012.35 rather than 012.34. The shifted point is also where the marker and the
                 ' index label are drawn.
-                srPort.x = srPort.x + 0.005
-                srPort.y = srPort.y + 0.005
+                srPoint.x = srPoint.x + 0.005
+                srPoint.y = srPoint.y + 0.005
                 angle = SearchResult.Item2(i).angle
                 angle = angle + 0.005
                 mag = SearchResult.Item2(i).Magnification
                 mag = mag + 0.005
                 ' Str puts a leading space in front of non-negative numbers, so the label for hit
                 ' 0 reads " 0".
-                AxFvxDisplayEx1.DrawText(0, srPort, Str(i))
-                AxFvxDisplayEx1.DrawData(0, srPort)
+                AxFvxDisplayEx1.DrawText(0, srPoint, Str(i))
+                AxFvxDisplayEx1.DrawData(0, srPoint)
 
                 txtResult.Text = txtResult.Text & _
                                  Format(i, "000  ") & _
-                                 Format(srPort.x, "000.00   ") & _
-                                 Format(srPort.y, "000.00   ") & _
+                                 Format(srPoint.x, "000.00   ") & _
+                                 Format(srPoint.y, "000.00   ") & _
                                  Format(angle, "000.00    ") & _
                                  Format(mag, "000.00    ") & _
                                  Format(SearchResult.Item2(i).score, "000") & _
@@ -452,21 +452,21 @@ Friend Class frmMain
                                     " No    X        Y      angle      scale    score" & vbCrLf
 
                 For i = 0 To areaScoreRs.Count - 1
-                    srPort.x = areaScoreRs.Item2(i).x
-                    srPort.y = areaScoreRs.Item2(i).y
-                    srPort.x = srPort.x + 0.005
-                    srPort.y = srPort.y + 0.005
+                    srPoint.x = areaScoreRs.Item2(i).x
+                    srPoint.y = areaScoreRs.Item2(i).y
+                    srPoint.x = srPoint.x + 0.005
+                    srPoint.y = srPoint.y + 0.005
                     angle = areaScoreRs.Item2(i).angle
                     angle = angle + 0.005
                     mag = areaScoreRs.Item2(i).Magnification
                     mag = mag + 0.005
-                    AxFvxDisplayEx1.DrawText(0, srPort, Str(i))
-                    AxFvxDisplayEx1.DrawData(0, srPort)
+                    AxFvxDisplayEx1.DrawText(0, srPoint, Str(i))
+                    AxFvxDisplayEx1.DrawData(0, srPoint)
 
                     txtResult.Text = txtResult.Text & _
                                      Format(i, "000  ") & _
-                                     Format(srPort.x, "000.00   ") & _
-                                     Format(srPort.y, "000.00   ") & _
+                                     Format(srPoint.x, "000.00   ") & _
+                                     Format(srPoint.y, "000.00   ") & _
                                      Format(angle, "000.00    ") & _
                                      Format(mag, "000.00    ") & _
                                      Format(areaScoreRs.Item2(i).score, "000") & _
@@ -483,7 +483,7 @@ Friend Class frmMain
         End Try
         SearchResult = Nothing
         areaScoreRs = Nothing
-        srPort = Nothing
+        srPoint = Nothing
         rectangle = Nothing
     End Sub
 

@@ -19,8 +19,8 @@ internal sealed partial class _IFvxFPMEvents_EventProvider : _IFvxFPMEvents_Even
     m_ConnectionPoint = tempConnectionPoint;
     m_aEventSinkHelpers = new ArrayList();
   }
-  public _IFvxFPMEvents_EventProvider(Object RCWtestObj) {
-    m_ConnectionPointContainer = (IConnectionPointContainer)RCWtestObj;
+  public _IFvxFPMEvents_EventProvider(Object container) {
+    m_ConnectionPointContainer = (IConnectionPointContainer)container;
   }
   public void Dispose() {
     Cleanup();

@@ -1,5 +1,5 @@
 Namespace FPM
-Module Module1
+Module ErrorMessages
 #Region "FPM用 Module宣言"
 
     ''' <summary>
