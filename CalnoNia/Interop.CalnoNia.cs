@@ -368,23 +368,7 @@ namespace CalnoNia
         private void Init()
         {
             global::System.Runtime.InteropServices.ComTypes.IConnectionPoint tempConnectionPoint = default(global::System.Runtime.InteropServices.ComTypes.IConnectionPoint);
-            global::System.Guid tempGuid = new System.Guid(new byte[] {
-                    34,
-                    54,
-                    64,
-                    32,
-                    108,
-                    146,
-                    213,
-                    17,
-                    142,
-                    56,
-                    0,
-                    2,
-                    68,
-                    4,
-                    120,
-                    123});
+            global::System.Guid tempGuid = typeof(global::CalnoNia._IPatternPropEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tempGuid, out tempConnectionPoint);
             this.m_ConnectionPoint = tempConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -411,23 +395,7 @@ namespace CalnoNia
         private void Init()
         {
             global::System.Runtime.InteropServices.ComTypes.IConnectionPoint tempConnectionPoint = default(global::System.Runtime.InteropServices.ComTypes.IConnectionPoint);
-            global::System.Guid tempGuid = new System.Guid(new byte[] {
-                    49,
-                    128,
-                    207,
-                    116,
-                    92,
-                    146,
-                    213,
-                    17,
-                    142,
-                    56,
-                    0,
-                    2,
-                    68,
-                    4,
-                    120,
-                    123});
+            global::System.Guid tempGuid = typeof(global::CalnoNia._IFvxPatternEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tempGuid, out tempConnectionPoint);
             this.m_ConnectionPoint = tempConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -10,10 +10,7 @@ internal sealed partial class _IFvxFPMEvents_EventProvider : _IFvxFPMEvents_Even
   private IConnectionPoint m_ConnectionPoint;
   private void Init() {
     IConnectionPoint tempConnectionPoint = null;
-    Guid tmp = new Guid(new byte[] {
-      (byte)0x68, (byte)0x49, (byte)0x20, (byte)0x0C, (byte)0xF4, (byte)0x4C,
-      (byte)0xF5, (byte)0x46, (byte)0x88, (byte)0x0C, (byte)0x85,
-      (byte)0xD0, (byte)0xE2, (byte)0x02, (byte)0x95, (byte)0xB0 });
+    Guid tmp = typeof(_IFvxFPMEvents).GUID;
 
     m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out tempConnectionPoint);
     m_ConnectionPoint = tempConnectionPoint;
