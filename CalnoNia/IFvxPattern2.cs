@@ -3,7 +3,7 @@ using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 namespace CalnoNia
 {
-    [ComImport, Guid("A134C6C8-7092-4CE7-827B-F0CC03F849E6"), TypeLibType(4160)]
+    [ComImport, Guid("A134C6C8-7092-4CE7-827B-F0CC03F849E6"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     public interface IFvxPattern2 : IFvxPattern
     {
         [DispId(1)]

@@ -3,7 +3,7 @@ using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 namespace CalnoNia
 {
-    [ComImport, TypeLibType(4160), Guid("A70F5796-A7B5-42B7-9D8F-3005D0299781")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("A70F5796-A7B5-42B7-9D8F-3005D0299781")]
     public interface IFvxPattern3 : IFvxPattern2
     {
         [DispId(1)]

@@ -3,7 +3,7 @@ using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 namespace CalnoNia
 {
-    [ComImport, Guid("4CCAC8E4-710A-4D88-9920-402F22588434"), TypeLibType(4160)]
+    [ComImport, Guid("4CCAC8E4-710A-4D88-9920-402F22588434"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     public interface IFvxPattern4 : IFvxPattern3
     {
         [DispId(1)]
